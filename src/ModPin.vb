@@ -132,7 +132,7 @@ Module ModPin
         Dim PrevPositie As Integer
         AppPath = System.Reflection.Assembly.GetExecutingAssembly.Location
         Do
-            Positie = InStr(Positie + 1, AppPath, "\", CompareMethod.Text)
+            Positie = InStr(Positie + 1, AppPath, IO.Path.DirectorySeparatorChar, CompareMethod.Text)
             If Positie = 0 Then
                 If Not Right(Mid(AppPath, 1, PrevPositie), 1) = "\" Then
                     GetAppPath = Mid(AppPath, 1, PrevPositie) & "\"
