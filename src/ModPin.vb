@@ -148,13 +148,13 @@ Module ModPin
     Public Sub VulPinPictGrid()
         Dim afbeelding As Image
         Dim PintfoList As New DirectoryInfo(GetAppPath() & "images")
-        Dim BMPfiles() As FileInfo = PintfoList.GetFiles("*.*")
+        Dim BMPfiles() As FileInfo = If(PintfoList.Exists, PintfoList.GetFiles("*.*"), New FileInfo() {})
         ImList.ImageSize = New Size(78, 53)
         If BMPfiles.Length = 0 Then
             MsgBox("Pinguard images folder empty or not found!", vbCritical)
         Else
             For Each FI As FileInfo In BMPfiles
-                If InStr(".bmp.BMP.jpg.JPG.png.PNG", FI.Extension, CompareMethod.Text) Then
+                If FI.Extension <> "" AndAlso InStr(".bmp.BMP.jpg.JPG.png.PNG", FI.Extension, CompareMethod.Text) Then
                     afbeelding = Image.FromFile(FI.FullName)
                     ImList.Images.Add(LCase(FI.Name), Image.FromFile(FI.FullName))
                 End If
@@ -162,7 +162,7 @@ Module ModPin
             Pinpict.lv_kaarten.LargeImageList = ImList
             Pinpict.lv_kaarten.View = View.LargeIcon
             For Each FI As FileInfo In BMPfiles
-                If InStr(".bmp.BMP.jpg.JPG.png.PNG", FI.Extension, CompareMethod.Text) Then
+                If FI.Extension <> "" AndAlso InStr(".bmp.BMP.jpg.JPG.png.PNG", FI.Extension, CompareMethod.Text) Then
                     afbeelding = Image.FromFile(FI.FullName)
                     ImList.Images.Add(Image.FromFile(FI.FullName))
                     Pinpict.lv_kaarten.Items.Add(LCase(FI.Name), LCase(FI.Name))
@@ -233,7 +233,7 @@ Module ModPin
                     Melding = Melding & "Default picture loaded."
                     MsgBox(Melding, vbInformation)
                     Icoon = "default.jpg"
-                    PinRecords(CurrRec).icon = Icoon
+                    PinRecords(CurrRec).icon = Icoon & Space(40 - Len(Icoon))
                 End If
                 Pinguard.lv_kaarten.Items.Add("", Icoon)
             Next
@@ -248,11 +248,11 @@ Module ModPin
             geticon = Trim(PinRecords(CurrRec).icon)
         Else
             geticon = Trim(PinRecords(CurrRec).icon) & ".bmp"
-            If Not System.IO.File.Exists(geticon) Then
+            If Not System.IO.File.Exists(GetAppPath() & "images\" & geticon) Then
                 geticon = Trim(PinRecords(CurrRec).icon) & ".jpg"
-                If Not System.IO.File.Exists(geticon) Then
+                If Not System.IO.File.Exists(GetAppPath() & "images\" & geticon) Then
                     geticon = Trim(PinRecords(CurrRec).icon) & ".png"
-                    If Not System.IO.File.Exists(geticon) Then
+                    If Not System.IO.File.Exists(GetAppPath() & "images\" & geticon) Then
                         geticon = Trim(PinRecords(CurrRec).icon)
                     End If
                 End If
@@ -260,13 +260,14 @@ Module ModPin
         End If
     End Function
 
-    Public Sub WriteRecord(ByRef CurrRec As Integer, Optional ByVal Bestand As String = "pinguard.fil")
+    Public Function WriteRecord(ByRef CurrRec As Integer, Optional ByVal Bestand As String = "pinguard.fil") As Boolean
         Dim appPath As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath)
         Dim BestandsNaam As String = System.IO.Path.Combine(appPath, Bestand)
         Dim conv_del(), conv_pict(), conv_naam(), conv_pin() As Char
         Dim I As Integer
         Dim Positie As Long
         Positie = (CurrRec - 1) * 66
+        WriteRecord = False
         Try
 
             ' Create new BinaryWriter object from file stream.
@@ -293,10 +294,11 @@ Module ModPin
 
                 writer.Close()
             End Using
+            WriteRecord = True
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-    End Sub
+    End Function
 
     Public Sub Compressfile()
         Dim TmpRecords() As Pinlayout
@@ -316,7 +318,11 @@ Module ModPin
                     ReDim Preserve TmpRecords(OpslagNr)
                     TmpRecords(OpslagNr) = PinRecords(CurrRecord)
                     OpslagNr += 1
-                    WriteRecord(OpslagNr, "pinguard.wrk")
+                    ' After a failed write the data file stays as it is, and the incomplete work file goes.
+                    If Not WriteRecord(OpslagNr, "pinguard.wrk") Then
+                        System.IO.File.Delete(PinBestandsNaam)
+                        Exit Sub
+                    End If
                 End If
             Next
 

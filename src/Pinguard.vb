@@ -97,8 +97,11 @@ Public Class Pinguard
         End If
         Dim ans As MsgBoxResult
         Dim chartje As String
+        ' The card is the one selected now, also when it was selected without a click.
+        If lv_kaarten.SelectedItems.Count = 0 Then Exit Sub
+        CurrRecord = lv_kaarten.SelectedItems(0).Index
         chartje = "Please conform removal of" & vbLf
-        chartje = chartje & Cardname.Text
+        chartje = chartje & PinRecords(CurrRecord).cardname
         ans = MsgBox(chartje, MsgBoxStyle.OkCancel)
         If ans = MsgBoxResult.Ok Then
             ' The record is only flagged here and is handed to Compressfile right after.
@@ -140,6 +143,9 @@ Public Class Pinguard
             Exit Sub
         End If
 
+        ' The card is the one selected now, also when it was selected without a click.
+        If lv_kaarten.SelectedItems.Count = 0 Then Exit Sub
+        CurrRecord = lv_kaarten.SelectedItems(0).Index
         Pindata.Text = "Edit Card"
         Pindata.Cardnameveld.Text = Trim(PinRecords(CurrRecord).cardname)
         Pindata.defpict.Tag = Trim(PinRecords(CurrRecord).icon)

@@ -160,8 +160,8 @@ Public Class PinguardTests
     <Fact>
     Public Sub EditRewritesOnlyTheSelectedCard()
         Dim main = Start(Master, Visa)
+        ' Selected as with the keyboard: no click.
         main.lv_kaarten.Items(1).Selected = True
-        ClickOn(main.lv_kaarten)
         Answer(AddressOf main.mnu_edit.PerformClick, Typed("abcd"),
                Sub(f)
                    Dim card = DirectCast(f, Pindata)
@@ -176,11 +176,16 @@ Public Class PinguardTests
 
     <Fact>
     Public Sub RemoveCardKeepsTheOthers()
-        Dim main = Start(Master, Visa)
-        Answer(AddressOf main.RemoveCardToolStripMenuItem.PerformClick, Says("Please conform removal of" & vbLf & main.Cardname.Text))
-        Assert.Equal(Visa, File.ReadAllText(DataFile))
-        Assert.Equal(1, main.lv_kaarten.Items.Count)
-        Assert.Equal("Visa", Trim(main.Cardname.Text))
+        File.WriteAllText(DataFile, Master & Visa & Record("missing.bmp", "Lost", "4567"))
+        Answer(AddressOf Forms.Pinguard.Show, Sub(f) f.Close())
+        Dim main = Forms.Pinguard
+        ' Selected as with the keyboard: no click, so the name above is still the first card's.
+        main.lv_kaarten.Items(1).Selected = True
+        Answer(AddressOf main.RemoveCardToolStripMenuItem.PerformClick, Says("Please conform removal of" & vbLf & "Visa".PadRight(20)))
+        ' The card whose picture is missing is written back with the default one, at full width.
+        Assert.Equal(Master & Record("default.jpg", "Lost", "4567"), File.ReadAllText(DataFile))
+        Assert.Equal(2, main.lv_kaarten.Items.Count)
+        Assert.Equal("Master", Trim(main.Cardname.Text))
     End Sub
 
     <Fact>
