@@ -6,8 +6,8 @@ Public Class Pindata
     ''' </summary>
     Private Sub Pindata_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         If CurrVeld = "pincode" Then
-            ' Backspace (character 8) must pass, or a typed digit could not be deleted.
-            If e.KeyChar = Convert.ToChar(8) Then Exit Sub
+            ' Backspace must pass, or a typed digit could not be deleted.
+            If e.KeyChar = ControlChars.Back Then Exit Sub
             If InStr("0123456789", (e.KeyChar.ToString), CompareMethod.Text) = 0 Then
                 e.Handled = True
             Else

@@ -5,8 +5,8 @@ Public Class Pinpass
     ''' know only the letters A to Z, so nothing else is taken.
     ''' </summary>
     Private Sub Pinpass_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        ' Backspace (character 8) must pass, or a typed letter could not be deleted.
-        If e.KeyChar = Convert.ToChar(8) Then Exit Sub
+        ' Backspace must pass, or a typed letter could not be deleted.
+        If e.KeyChar = ControlChars.Back Then Exit Sub
         If InStr("ABCDEFGHIJKLMNOPQRSTUVWXYZ", (e.KeyChar.ToString), CompareMethod.Text) = 0 Then
             e.Handled = True
         End If
