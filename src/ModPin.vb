@@ -146,7 +146,6 @@ Module ModPin
     End Function
     Public ImList As New ImageList
     Public Sub VulPinPictGrid()
-        Dim afbeelding As Image
         Dim PintfoList As New DirectoryInfo(GetAppPath() & "images")
         Dim BMPfiles() As FileInfo = If(PintfoList.Exists, PintfoList.GetFiles("*.*"), New FileInfo() {})
         ImList.ImageSize = New Size(78, 53)
@@ -155,7 +154,6 @@ Module ModPin
         Else
             For Each FI As FileInfo In BMPfiles
                 If FI.Extension <> "" AndAlso InStr(".bmp.BMP.jpg.JPG.png.PNG", FI.Extension, CompareMethod.Text) Then
-                    afbeelding = Image.FromFile(FI.FullName)
                     ImList.Images.Add(LCase(FI.Name), Image.FromFile(FI.FullName))
                 End If
             Next
@@ -163,7 +161,6 @@ Module ModPin
             Pinpict.lv_kaarten.View = View.LargeIcon
             For Each FI As FileInfo In BMPfiles
                 If FI.Extension <> "" AndAlso InStr(".bmp.BMP.jpg.JPG.png.PNG", FI.Extension, CompareMethod.Text) Then
-                    afbeelding = Image.FromFile(FI.FullName)
                     ImList.Images.Add(Image.FromFile(FI.FullName))
                     Pinpict.lv_kaarten.Items.Add(LCase(FI.Name), LCase(FI.Name))
                 End If
