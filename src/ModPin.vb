@@ -10,11 +10,11 @@ Module ModPin
 
     Public Function decrypt(ByVal PIN) As String
         Dim number As Integer
-        Dim TheRiddle As String
+        Dim sleutel As String
         decrypt = ""
         For i = 1 To 4
-            number = Val(Mid(PIN, i, 1)) : TheRiddle = Mid(PassWord, i, 1)
-            Select Case TheRiddle
+            number = Val(Mid(PIN, i, 1)) : sleutel = Mid(PassWord, i, 1)
+            Select Case sleutel
                 Case "A", "N" : decrypt &= Trim(Str(an(number)))
                 Case "B", "O" : decrypt &= Trim(Str(bo(number)))
                 Case "C", "P" : decrypt &= Trim(Str(cp(number)))

@@ -96,13 +96,13 @@ Public Class Pinguard
             Exit Sub
         End If
         Dim ans As MsgBoxResult
-        Dim chartje As String
+        Dim Melding As String
         ' The card is the one selected now, also when it was selected without a click.
         If lv_kaarten.SelectedItems.Count = 0 Then Exit Sub
         CurrRecord = lv_kaarten.SelectedItems(0).Index
-        chartje = "Please conform removal of" & vbLf
-        chartje = chartje & PinRecords(CurrRecord).cardname
-        ans = MsgBox(chartje, MsgBoxStyle.OkCancel)
+        Melding = "Please conform removal of" & vbLf
+        Melding = Melding & PinRecords(CurrRecord).cardname
+        ans = MsgBox(Melding, MsgBoxStyle.OkCancel)
         If ans = MsgBoxResult.Ok Then
             ' The record is only flagged here and is handed to Compressfile right after.
             PinRecords(CurrRecord).deleted = "xx"
