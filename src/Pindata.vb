@@ -8,11 +8,9 @@ Public Class Pindata
         If CurrVeld = "pincode" Then
             ' Backspace must pass, or a typed digit could not be deleted.
             If e.KeyChar = ControlChars.Back Then Exit Sub
-            If InStr("0123456789", (e.KeyChar.ToString), CompareMethod.Text) = 0 Then
+            If InStr("0123456789", e.KeyChar.ToString, CompareMethod.Text) = 0 Then
                 e.Handled = True
-            Else
             End If
-        Else
         End If
     End Sub
 

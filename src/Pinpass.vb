@@ -7,7 +7,7 @@ Public Class Pinpass
     Private Sub Pinpass_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' Backspace must pass, or a typed letter could not be deleted.
         If e.KeyChar = ControlChars.Back Then Exit Sub
-        If InStr("ABCDEFGHIJKLMNOPQRSTUVWXYZ", (e.KeyChar.ToString), CompareMethod.Text) = 0 Then
+        If InStr("ABCDEFGHIJKLMNOPQRSTUVWXYZ", e.KeyChar.ToString, CompareMethod.Text) = 0 Then
             e.Handled = True
         End If
     End Sub
