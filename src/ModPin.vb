@@ -257,13 +257,13 @@ Module ModPin
         End If
     End Function
 
-    Public Function WriteRecord(ByRef CurrRec As Integer, Optional ByVal Bestand As String = "pinguard.fil") As Boolean
+    Public Function WriteRecord(ByRef recnumber As Integer, Optional ByVal Bestand As String = "pinguard.fil") As Boolean
         Dim appPath As String = System.IO.Path.GetDirectoryName(Application.ExecutablePath)
         Dim BestandsNaam As String = System.IO.Path.Combine(appPath, Bestand)
         Dim conv_del(), conv_pict(), conv_naam(), conv_pin() As Char
         Dim I As Integer
         Dim Positie As Long
-        Positie = (CurrRec - 1) * 66
+        Positie = (recnumber - 1) * 66
         WriteRecord = False
         Try
 
