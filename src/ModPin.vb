@@ -244,12 +244,13 @@ Module ModPin
         If Not InStr(PinRecords(CurrRec).icon, ".") = 0 Then
             geticon = Trim(PinRecords(CurrRec).icon)
         Else
+            Dim ImagesFolder As String = GetAppPath() & "images\"
             geticon = Trim(PinRecords(CurrRec).icon) & ".bmp"
-            If Not System.IO.File.Exists(GetAppPath() & "images\" & geticon) Then
+            If Not System.IO.File.Exists(ImagesFolder & geticon) Then
                 geticon = Trim(PinRecords(CurrRec).icon) & ".jpg"
-                If Not System.IO.File.Exists(GetAppPath() & "images\" & geticon) Then
+                If Not System.IO.File.Exists(ImagesFolder & geticon) Then
                     geticon = Trim(PinRecords(CurrRec).icon) & ".png"
-                    If Not System.IO.File.Exists(GetAppPath() & "images\" & geticon) Then
+                    If Not System.IO.File.Exists(ImagesFolder & geticon) Then
                         geticon = Trim(PinRecords(CurrRec).icon)
                     End If
                 End If
